@@ -23,6 +23,7 @@ Partial Class CardValidator
     Public WithEvents Picture1 As System.Windows.Forms.PictureBox
     Public WithEvents Exit_Renamed As System.Windows.Forms.Button
     Public WithEvents Validate_Renamed As System.Windows.Forms.Button
+    Public WithEvents UpdateCheck As System.Windows.Forms.Button
     Public WithEvents Status As System.Windows.Forms.Label
     Public WithEvents Label5 As System.Windows.Forms.Label
     Public WithEvents Detected As System.Windows.Forms.Label
@@ -41,6 +42,7 @@ Partial Class CardValidator
         Me.Picture1 = New System.Windows.Forms.PictureBox()
         Me.Exit_Renamed = New System.Windows.Forms.Button()
         Me.Validate_Renamed = New System.Windows.Forms.Button()
+        Me.UpdateCheck = New System.Windows.Forms.Button()
         Me.Status = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.Detected = New System.Windows.Forms.Label()
@@ -105,6 +107,19 @@ Partial Class CardValidator
         Me.Validate_Renamed.TabIndex = 0
         Me.Validate_Renamed.Text = "Validate Card"
         Me.Validate_Renamed.UseVisualStyleBackColor = False
+        '
+        'UpdateCheck
+        '
+        Me.UpdateCheck.BackColor = System.Drawing.SystemColors.Control
+        Me.UpdateCheck.Cursor = System.Windows.Forms.Cursors.Default
+        Me.UpdateCheck.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.UpdateCheck.Location = New System.Drawing.Point(392, 336)
+        Me.UpdateCheck.Name = "UpdateCheck"
+        Me.UpdateCheck.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.UpdateCheck.Size = New System.Drawing.Size(129, 49)
+        Me.UpdateCheck.TabIndex = 12
+        Me.UpdateCheck.Text = "Check for updates"
+        Me.UpdateCheck.UseVisualStyleBackColor = False
         '
         'Status
         '
@@ -218,6 +233,7 @@ Partial Class CardValidator
         Me.Controls.Add(Me.Picture1)
         Me.Controls.Add(Me.Exit_Renamed)
         Me.Controls.Add(Me.Validate_Renamed)
+        Me.Controls.Add(Me.UpdateCheck)
         Me.Controls.Add(Me.Status)
         Me.Controls.Add(Me.Label5)
         Me.Controls.Add(Me.Detected)

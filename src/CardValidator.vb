@@ -42,7 +42,7 @@ Friend Class CardValidator
 NotFound:
 		MsgBox("Unable to launch: " & path, MsgBoxStyle.OkOnly + MsgBoxStyle.Information + MsgBoxStyle.OkOnly + MsgBoxStyle.MsgBoxSetForeground)
 	End Sub
-	Private Sub UpdateCheck_Click()
+	Private Sub UpdateCheck_Click() Handles UpdateCheck.Click
 		On Error GoTo NotFound
 		Dim path As String
 		path = My.Application.Info.DirectoryPath & "\" & Client
@@ -203,7 +203,7 @@ NotFound:
 				End Select
 			Case 15 'Could be JCB
 				Select Case CShort(Mid(strNumber, 1, 4))
-					Case 2031, 1800
+					Case 2131, 1800
 						CreditCardType = "JCB"
 						Exit Function
 				End Select
