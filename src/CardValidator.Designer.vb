@@ -21,8 +21,8 @@ Partial Class CardValidator
     Public ToolTip1 As System.Windows.Forms.ToolTip
 	Public WithEvents CardNumber As System.Windows.Forms.TextBox
     Public WithEvents Picture1 As System.Windows.Forms.PictureBox
-    Public WithEvents Exit_Renamed As System.Windows.Forms.Button
-    Public WithEvents Validate_Renamed As System.Windows.Forms.Button
+    Public WithEvents ExitProgram As System.Windows.Forms.Button
+    Public WithEvents ValidateCard As System.Windows.Forms.Button
     Public WithEvents UpdateCheck As System.Windows.Forms.Button
     Public WithEvents Status As System.Windows.Forms.Label
     Public WithEvents Label5 As System.Windows.Forms.Label
@@ -40,8 +40,8 @@ Partial Class CardValidator
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.CardNumber = New System.Windows.Forms.TextBox()
         Me.Picture1 = New System.Windows.Forms.PictureBox()
-        Me.Exit_Renamed = New System.Windows.Forms.Button()
-        Me.Validate_Renamed = New System.Windows.Forms.Button()
+        Me.ExitProgram = New System.Windows.Forms.Button()
+        Me.ValidateCard = New System.Windows.Forms.Button()
         Me.UpdateCheck = New System.Windows.Forms.Button()
         Me.Status = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
@@ -82,31 +82,31 @@ Partial Class CardValidator
         Me.Picture1.TabIndex = 3
         Me.Picture1.TabStop = False
         '
-        'Exit_Renamed
+        'ExitProgram
         '
-        Me.Exit_Renamed.BackColor = System.Drawing.SystemColors.Control
-        Me.Exit_Renamed.Cursor = System.Windows.Forms.Cursors.Default
-        Me.Exit_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Exit_Renamed.Location = New System.Drawing.Point(392, 448)
-        Me.Exit_Renamed.Name = "Exit_Renamed"
-        Me.Exit_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Exit_Renamed.Size = New System.Drawing.Size(129, 49)
-        Me.Exit_Renamed.TabIndex = 1
-        Me.Exit_Renamed.Text = "Exit"
-        Me.Exit_Renamed.UseVisualStyleBackColor = False
+        Me.ExitProgram.BackColor = System.Drawing.SystemColors.Control
+        Me.ExitProgram.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ExitProgram.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ExitProgram.Location = New System.Drawing.Point(392, 448)
+        Me.ExitProgram.Name = "ExitProgram"
+        Me.ExitProgram.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.ExitProgram.Size = New System.Drawing.Size(129, 49)
+        Me.ExitProgram.TabIndex = 1
+        Me.ExitProgram.Text = "Exit"
+        Me.ExitProgram.UseVisualStyleBackColor = False
         '
-        'Validate_Renamed
+        'ValidateCard
         '
-        Me.Validate_Renamed.BackColor = System.Drawing.SystemColors.Control
-        Me.Validate_Renamed.Cursor = System.Windows.Forms.Cursors.Default
-        Me.Validate_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.Validate_Renamed.Location = New System.Drawing.Point(248, 448)
-        Me.Validate_Renamed.Name = "Validate_Renamed"
-        Me.Validate_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.Validate_Renamed.Size = New System.Drawing.Size(129, 49)
-        Me.Validate_Renamed.TabIndex = 0
-        Me.Validate_Renamed.Text = "Validate Card"
-        Me.Validate_Renamed.UseVisualStyleBackColor = False
+        Me.ValidateCard.BackColor = System.Drawing.SystemColors.Control
+        Me.ValidateCard.Cursor = System.Windows.Forms.Cursors.Default
+        Me.ValidateCard.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.ValidateCard.Location = New System.Drawing.Point(248, 448)
+        Me.ValidateCard.Name = "ValidateCard"
+        Me.ValidateCard.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.ValidateCard.Size = New System.Drawing.Size(129, 49)
+        Me.ValidateCard.TabIndex = 0
+        Me.ValidateCard.Text = "Validate Card"
+        Me.ValidateCard.UseVisualStyleBackColor = False
         '
         'UpdateCheck
         '
@@ -231,8 +231,8 @@ Partial Class CardValidator
         Me.Controls.Add(Me.Label6)
         Me.Controls.Add(Me.CardNumber)
         Me.Controls.Add(Me.Picture1)
-        Me.Controls.Add(Me.Exit_Renamed)
-        Me.Controls.Add(Me.Validate_Renamed)
+        Me.Controls.Add(Me.ExitProgram)
+        Me.Controls.Add(Me.ValidateCard)
         Me.Controls.Add(Me.UpdateCheck)
         Me.Controls.Add(Me.Status)
         Me.Controls.Add(Me.Label5)

@@ -23,7 +23,7 @@ Friend Class CardValidator
 	''' <summary>
 	''' End stops the process at once, so the form's Closing and Closed events do not run.
 	''' </summary>
-	Private Sub Exit_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Exit_Renamed.Click
+	Private Sub ExitProgram_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ExitProgram.Click
         End
 	End Sub
 	Private Sub CardValidator_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
@@ -51,7 +51,7 @@ NotFound:
 NotFound:
         MsgBox("Unable to launch: " & path, MsgBoxStyle.OkOnly + MsgBoxStyle.Information + MsgBoxStyle.OkOnly + MsgBoxStyle.MsgBoxSetForeground)
 	End Sub
-	Private Sub Validate_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Validate_Renamed.Click
+	Private Sub ValidateCard_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ValidateCard.Click
 		Dim Number As Object
 		' Both labels are cleared first so that results from an earlier number never stay on
 		' screen.

@@ -51,7 +51,7 @@ Public Class CardValidatorTests
         Dim form As New CardValidator()
         form.Show()
         form.CardNumber.Text = number
-        form.Validate_Renamed.PerformClick()
+        form.ValidateCard.PerformClick()
         Return form
     End Function
 
