@@ -2,9 +2,9 @@ Friend Class CardValidator
 	Inherits System.Windows.Forms.Form
     Private Declare Function SetWindowPos Lib "user32" (ByVal hwnd As Integer, ByVal hWndInsertAfter As Integer, ByVal x As Integer, ByVal Y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal wFlags As Integer) As Integer
 	Dim Client, Argument As String
-    Function SetTopMostWindow(ByRef hwnd As Integer, ByRef Topmost_Renamed As Boolean) As Integer
+    Function SetTopMostWindow(ByRef hwnd As Integer, ByRef makeTopmost As Boolean) As Integer
         Dim result As Integer
-        If Topmost_Renamed = True Then
+        If makeTopmost = True Then
             ' Passing -1 as hWndInsertAfter puts the form above all non-topmost windows, and -2
             ' removes that. Flags 3 (no size, no move) keep the 0,0,0,0 position and size from
             ' being applied.
@@ -209,7 +209,7 @@ NotFound:
 				End Select
 		End Select
 	End Function
-	Private Function IsInteger(ByRef str_Renamed As String) As Boolean
+	Private Function IsInteger(ByRef strValue As String) As Boolean
 		Dim enteredChar As Short
 		Dim chr As Byte
 		Dim ChrOrd As Byte
@@ -218,8 +218,8 @@ NotFound:
 		' A "+" (43) or a "-" (45) is also permitted, but only in the
 		' first position.
 
-		For chr = 1 To Len(str_Renamed)
-			enteredChar = Asc(Mid(str_Renamed, chr, 1))
+		For chr = 1 To Len(strValue)
+			enteredChar = Asc(Mid(strValue, chr, 1))
 			If enteredChar > 47 And enteredChar < 58 Then
 				ChrOrd = ChrOrd + 1
 			Else
@@ -243,9 +243,9 @@ NotFound:
 		' This is it.  The length of ChrOrd should equal the length of the
 		' string.  If it does, then the str is all zeros and integers.
 		' The others are handled as they arise.
-		If ChrOrd = Len(str_Renamed) Then
+		If ChrOrd = Len(strValue) Then
 			' If the value is larger than the largest integer, reject it
-			If Val(str_Renamed) > 32767 Or Val(str_Renamed) < -32768 Then
+			If Val(strValue) > 32767 Or Val(strValue) < -32768 Then
 				IsInteger = False
 			Else
 				IsInteger = True
