@@ -52,7 +52,7 @@ NotFound:
         MsgBox("Unable to launch: " & path, MsgBoxStyle.OkOnly + MsgBoxStyle.Information + MsgBoxStyle.OkOnly + MsgBoxStyle.MsgBoxSetForeground)
 	End Sub
 	Private Sub ValidateCard_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ValidateCard.Click
-		Dim Number As Object
+		Dim cardType As String
 		' Both labels are cleared first so that results from an earlier number never stay on
 		' screen.
 		Status.Text = ""
@@ -64,11 +64,11 @@ NotFound:
 			' for non-digit input.
 			If IsValid(CardNumber.Text) Then
 				Status.Text = "The card number is valid"
-				Number = CreditCardType(CardNumber.Text)
-				If Number = "" Then
+				cardType = CreditCardType(CardNumber.Text)
+				If cardType = "" Then
 					Detected.Text = "Unknown card type"
 				Else
-					Detected.Text = CStr(Number)
+					Detected.Text = cardType
 				End If
 			Else
 				Status.Text = "Invalid card number"
