@@ -146,7 +146,7 @@ NotFound:
 		Dim numberLength As Short
 		' This assumes strNumber is all digits, as IsValid has already ensured. CShort would fail
 		' on any other character.
-		numberLength = CShort(Len(strNumber))
+		numberLength = Len(strNumber)
 
 		' Order matters here. Mastercard 51-55 is tested before Visa, and 16-digit JCB (any
 		' leading 3) is tested last. If nothing matches, the function returns without a name.
@@ -245,7 +245,7 @@ NotFound:
 		' The others are handled as they arise.
 		If ChrOrd = Len(strValue) Then
 			' If the value is larger than the largest integer, reject it
-			If Val(strValue) > 32767 Or Val(strValue) < -32768 Then
+			If Val(strValue) > Short.MaxValue Or Val(strValue) < Short.MinValue Then
 				IsInteger = False
 			Else
 				IsInteger = True
